@@ -51,7 +51,7 @@ Public Class frmPrincipal
         ' An empty box compares equal to Nothing, so nothing is built or sent.
         If txtDatos.Text = Nothing Then Return False
         txtASCII.Text = ""
-        srts = Split(txtDatos.Text, vbNewLine)
+        srts = txtDatos.Lines
         For i = 0 To UBound(srts)
             If Mid$(srts(i), 1, 1) = "." Then
                 ' A leading dot marks a numeric code; only the low eight bits are kept, so ".300"
