@@ -58,17 +58,15 @@ Public Class FrmPrincipalTests
 
     <Fact>
     Public Sub ActualizarLeeOtraVezLosPuertos()
-        Cartel("/dev/ttyUSB92")
         Forma.Show()
-        Cartel("/dev/ttyUSB93")
-        Assert.DoesNotContain("/dev/ttyUSB93", Forma.cboPuertos.Items.Cast(Of String)())
+        Cartel("/dev/ttyUSB92")
+        Assert.DoesNotContain("/dev/ttyUSB92", Forma.cboPuertos.Items.Cast(Of String)())
         Forma.cmdActualizar.PerformClick()
-        Assert.Contains("/dev/ttyUSB93", Forma.cboPuertos.Items.Cast(Of String)())
+        Assert.Contains("/dev/ttyUSB92", Forma.cboPuertos.Items.Cast(Of String)())
     End Sub
 
     <Fact>
     Public Sub ArmarCadenaDaLosCodigosDeCadaLinea()
-        Cartel("/dev/ttyUSB94")
         Forma.Show()
         Forma.txtDatos.Text = "Hola" & vbLf & ".300" & vbCrLf & ".-1"
         Forma.cmdArmaCadena.PerformClick()
@@ -80,9 +78,9 @@ Public Class FrmPrincipalTests
 
     <Fact>
     Public Sub EnviarMandaLosCodigosAlPuertoElegido()
-        Dim letrero = Cartel("/dev/ttyUSB95")
+        Dim letrero = Cartel("/dev/ttyUSB93")
         Forma.Show()
-        Forma.cboPuertos.SelectedItem = "/dev/ttyUSB95"
+        Forma.cboPuertos.SelectedItem = "/dev/ttyUSB93"
         Forma.txtDatos.Text = "Hi" & vbCrLf & ".300"
         Forma.cmdEnviar.PerformClick()
         Assert.Equal("72 - 105 - 44 - ", Recibe(letrero, 3))
