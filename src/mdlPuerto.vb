@@ -37,7 +37,11 @@ falla:
                 .DataBits = 8
                 .Parity = Parity.None
                 .StopBits = StopBits.One
-                .Open()
+                ' A port that does not open (busy or unplugged) makes the send return False.
+                Try
+                    .Open()
+                Catch
+                End Try
                 .WriteTimeout = 1000
             End With
         End If
@@ -47,8 +51,8 @@ falla:
                 ' separator is not sent.
                 .Write(buffer, 0, UBound(buffer))
                 ' Any pending byte keeps the loop going; DoEvents keeps the form responsive
-                ' meanwhile.
-                Do While .BytesToWrite
+                ' meanwhile, and a second press may send and close the port before it ends.
+                Do While .IsOpen AndAlso .BytesToWrite
                     Application.DoEvents()
                     Sleep(10)
                 Loop

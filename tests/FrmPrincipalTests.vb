@@ -92,6 +92,10 @@ Public Class FrmPrincipalTests
         Forma.txtDatos.Text = "A"
         Forma.cmdEnviar.PerformClick()
         Assert.Equal("72 - 105 - 44 - 65 - ", Recibe(letrero, 4))
+        ' With the sign unplugged the send fails and the program goes on.
+        Process.Start("kill", CStr(letrero.Id)).WaitForExit()
+        letrero.WaitForExit()
+        Assert.False(mandaPuerto(New Byte() {65, 0}))
     End Sub
 
     <Fact>
