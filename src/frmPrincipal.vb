@@ -28,7 +28,7 @@ Public Class frmPrincipal
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles cmdActualizar.Click
+    Private Sub cmdActualizar_Click(sender As System.Object, e As System.EventArgs) Handles cmdActualizar.Click
 
         If cargaCOM() = 0 Then
             MsgBox("No hay puertos COM en el sistema. El programa no puede continuar.")
