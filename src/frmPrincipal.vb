@@ -44,23 +44,23 @@ Public Class frmPrincipal
     End Sub
 
     Function armaASCII() As Boolean
-        Dim srts() As String
+        Dim lineas() As String
         Dim dato As Byte
         Dim nas As String
         nas = ""
         ' An empty box compares equal to Nothing, so nothing is built or sent.
         If txtDatos.Text = Nothing Then Return False
         txtASCII.Text = ""
-        srts = txtDatos.Lines
-        For i = 0 To UBound(srts)
-            If Mid$(srts(i), 1, 1) = "." Then
+        lineas = txtDatos.Lines
+        For i = 0 To UBound(lineas)
+            If Mid$(lineas(i), 1, 1) = "." Then
                 ' A leading dot marks a numeric code; only the low eight bits are kept, so ".300"
                 ' gives 44 and ".-1" gives 255.
-                dato = Val(Mid$(srts(i), 2, Len(srts(i)))) And 255
+                dato = Val(Mid$(lineas(i), 2, Len(lineas(i)))) And 255
                 txtASCII.AppendText(dato & " - ")
             Else
-                For j = 1 To Len(srts(i))
-                    dato = Asc(Mid$(srts(i), j, 1))
+                For j = 1 To Len(lineas(i))
+                    dato = Asc(Mid$(lineas(i), j, 1))
                     txtASCII.AppendText(dato & " - ")
                 Next
             End If
