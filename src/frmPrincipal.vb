@@ -46,8 +46,6 @@ Public Class frmPrincipal
     Function armaASCII() As Boolean
         Dim lineas() As String
         Dim dato As Byte
-        Dim nas As String
-        nas = ""
         ' An empty box compares equal to Nothing, so nothing is built or sent.
         If txtDatos.Text = Nothing Then Return False
         txtASCII.Text = ""
